@@ -174,7 +174,7 @@ Partial Public Class Form1
             ' nothing is extracted and False is returned.
             If extractfolder.Exists Then
                 If extractfolder.GetDirectories.Length > 0 Then
-                    For Each dir In extractfolder.GetDirectories
+                    For Each dir As DirectoryInfo In extractfolder.GetDirectories
                         dir.Delete(True)
                     Next
                 End If

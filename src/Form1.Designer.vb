@@ -1142,12 +1142,10 @@ Partial Class Form1
         '
         'FBDialog
         '
-        Me.FBDialog.UseDescriptionForTitle = True
         '
         'FBDialogBRIVONOR
         '
         Me.FBDialogBRIVONOR.Description = "Select Folder to Save Created _BRIVONOR Mission Files"
-        Me.FBDialogBRIVONOR.UseDescriptionForTitle = True
         '
         'Form1
         '
