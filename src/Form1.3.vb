@@ -396,7 +396,7 @@ Partial Public Class Form1
         ' When the grid's own vertical scrollbar shows, its width comes out of the two fill
         ' columns. For a 620 wide grid, a 100 wide column 2 and a 20 pixel bar, each column is
         ' 248, or 258 without the bar.
-        hasvscroll = (From control As VScrollBar In Me.DGVTracks.Controls.OfType(Of VScrollBar)()).SingleOrDefault.Visible
+        hasvscroll = If((From control As VScrollBar In Me.DGVTracks.Controls.OfType(Of VScrollBar)()).SingleOrDefault?.Visible, False)
         If hasvscroll Then
             maxi = (Me.DGVTracks.Width - Me.DGVTracks.Columns(2).Width - SystemInformation.VerticalScrollBarWidth) / 2 - 2
         Else
