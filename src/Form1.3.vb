@@ -573,7 +573,7 @@ Partial Public Class Form1
         For Each DirName As String In strarrbits
             ' The name shown skips the backslash and the next character too, so "Static\1Rain"
             ' shows as "Rain".
-            itempath = DirName.Substring(DirName.LastIndexOf("\") + 2)
+            itempath = DirName.Substring(DirName.LastIndexOf(Path.DirectorySeparatorChar) + 2)
             Me.LBStatics.Items.Add(itempath)
             Try
                 StaticsTxt(i) = File.ReadAllText(DirName & "\Desc.txt")

@@ -167,13 +167,13 @@ Partial Public Class Form1
         Dim PSTracks As String()
         ' In a Like pattern "$" is literal, so this picks the first file whose name starts with
         ' "$$" as the opening static.
-        Dim AFirstStatic As String = Array.Find(AFStatics, Function(s As String) s Like "*\$$*.mp3")
+        Dim AFirstStatic As String = Array.Find(AFStatics, Function(s As String) s Like "*" & Path.DirectorySeparatorChar & "$$*.mp3")
         If AFirstStatic IsNot Nothing Then
             ' If an AmbientFirst static exists from the same Playlist, make that the first running track
             FirstStatic = AFirstStatic
             PSTracks = New String(AStatics.Length - 1) {}
             Dim RemFirst As String() = AStatics
-            PSTracks = Array.FindAll(RemFirst, Function(s As String) Not s Like "*\$$*.mp3")
+            PSTracks = Array.FindAll(RemFirst, Function(s As String) Not s Like "*" & Path.DirectorySeparatorChar & "$$*.mp3")
         Else
             ' Saves the first static for last because it will be used as the start of the playlist
             Dim uppers As New Random
@@ -201,9 +201,9 @@ Partial Public Class Form1
         ' separate AmbientFirst tracks from this folder
         If NumTracks < PSTracks.Length + 1 Then
             ' if AmbientFirst tracks are available, they get played first
-            Dim AFTracks As String() = Array.FindAll(PSTracks, Function(s As String) s Like "*\$*.mp3")
+            Dim AFTracks As String() = Array.FindAll(PSTracks, Function(s As String) s Like "*" & Path.DirectorySeparatorChar & "$*.mp3")
             ' Loops AmbientFirst tracks before other Statics tracks commence
-            Dim NFTracks As String() = Array.FindAll(PSTracks, Function(s As String) Not s Like "*\$*.mp3")
+            Dim NFTracks As String() = Array.FindAll(PSTracks, Function(s As String) Not s Like "*" & Path.DirectorySeparatorChar & "$*.mp3")
             ShuffleSingle(NFTracks)
             ' The two filtered arrays split PSTracks between them, so together they refill it
             ' exactly before it is cut to one static per track.

@@ -87,7 +87,7 @@ Public Class NewFileDialog
                 TBCopysaveextra.Text = ""
                 Dim filenames() As String = System.IO.Directory.GetFiles(TracksFolder, "*.tkl")
                 For Each fn As String In filenames
-                    Dim lastslash As Integer = fn.LastIndexOf("\")
+                    Dim lastslash As Integer = fn.LastIndexOf(System.IO.Path.DirectorySeparatorChar)
                     ' Strips the folder and a four-character extension, e.g. "C:\T\mix.tkl": 12 -
                     ' 1 - 4 - 4 = 3, giving "mix".
                     Dim fs As Integer = fn.Length - 1 - lastslash - 4
@@ -101,7 +101,7 @@ Public Class NewFileDialog
                 TBCopysaveextra.Text = ""
                 Dim filenames() As String = System.IO.Directory.GetFiles(TracksFolder, "*.tkl")
                 For Each fn As String In filenames
-                    Dim lastslash As Integer = fn.LastIndexOf("\")
+                    Dim lastslash As Integer = fn.LastIndexOf(System.IO.Path.DirectorySeparatorChar)
                     Dim fs As Integer = fn.Length - 1 - lastslash - 4
                     ComTracklistName.Items.Add(fn.Substring(lastslash + 1, fs))
                 Next
@@ -117,7 +117,7 @@ Public Class NewFileDialog
                 TBCopysaveextra.Text = "(Note: Saved copies can be accessed" + vbCrLf + "via the Manage and Export tab)"
                 Dim filenames() As String = System.IO.Directory.GetFiles(PlaylistFolder, "*.ogg")
                 For Each fn As String In filenames
-                    Dim lastslash As Integer = fn.LastIndexOf("\")
+                    Dim lastslash As Integer = fn.LastIndexOf(System.IO.Path.DirectorySeparatorChar)
                     Dim fs As Integer = fn.Length - 1 - lastslash - 4
                     ComTracklistName.Items.Add(fn.Substring(lastslash + 1, fs))
                 Next
@@ -130,7 +130,7 @@ Public Class NewFileDialog
                 TBCopysaveextra.Text = ""
                 Dim filenames() As String = System.IO.Directory.GetFiles(TracksFolder, "*.tkl")
                 For Each fn As String In filenames
-                    Dim lastslash As Integer = fn.LastIndexOf("\")
+                    Dim lastslash As Integer = fn.LastIndexOf(System.IO.Path.DirectorySeparatorChar)
                     Dim fs As Integer = fn.Length - 1 - lastslash - 4
                     ComTracklistName.Items.Add(fn.Substring(lastslash + 1, fs))
                 Next
