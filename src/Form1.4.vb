@@ -162,7 +162,7 @@ Partial Public Class Form1
 #Region "Statics Code"
     Private Sub Get_Statics(ByVal StatFolder As String, ByVal NumTracks As Integer)
         ' Quick setup in case next link doesn't work
-        Dim AStatics As String() = Directory.GetFiles("Static\" & StatFolder, "*.mp3")
+        Dim AStatics As String() = Directory.GetFiles(Path.Combine("Static", StatFolder), "*.mp3")
         Dim AFStatics As String() = AStatics
         Dim PSTracks As String()
         ' In a Like pattern "$" is literal, so this picks the first file whose name starts with
