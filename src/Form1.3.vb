@@ -184,7 +184,7 @@ Partial Public Class Form1
 
     Private Sub BUTOpenFolder_Click(sender As Object, e As EventArgs) Handles BUTOpenFolder.Click
         Dim prc As New Diagnostics.ProcessStartInfo With {
-            .Arguments = BrivonorFolder,
+            .Arguments = Chr(34) & BrivonorFolder & Chr(34),
             .FileName = "explorer.exe"
         }
         Diagnostics.Process.Start(prc)

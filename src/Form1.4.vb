@@ -438,8 +438,8 @@ Partial Public Class Form1
             mizpath = TreeView1.SelectedNode.Tag.fullname & "\" & e.Item.Text & ".miz"
             K_mizBRIVONOR = TreeView1.SelectedNode.Tag.fullname & "\" & e.Item.Text
             CurFilePrefix = e.Item.Text
-            extractpath = SystemFolder & "\Temp\" & ListView1.SelectedItems(0).Text
-            Mizname = ListView1.SelectedItems(0).Text
+            extractpath = SystemFolder & "\Temp\" & e.Item.Text
+            Mizname = e.Item.Text
 
 
             ' Archive entry names use forward slashes as stored in the .miz.
