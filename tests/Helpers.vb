@@ -8,9 +8,11 @@ Friend Module Helpers
     Friend ReadOnly Docs As String = FileIO.SpecialDirectories.MyDocuments
     Friend ReadOnly Brivonor As String = Path.Combine(Docs, "RadioBRIVONOR")
 
-    ''' <summary>Removes RadioBRIVONOR; with folders, makes the folders that its first run makes.</summary>
+    ''' <summary>Removes RadioBRIVONOR and the test missions; with folders, makes the folders that its first run makes.</summary>
     Sub Reset(Optional folders As Boolean = True)
-        If Directory.Exists(Brivonor) Then Directory.Delete(Brivonor, True)
+        For Each d In {Brivonor, Path.Combine(Docs, "missions")}
+            If Directory.Exists(d) Then Directory.Delete(d, True)
+        Next
         If folders Then
             For Each d In {"System/Tracklists", "System/Temp", "Radio Playlist Files"}
                 Directory.CreateDirectory(Path.Combine(Brivonor, d))
@@ -26,13 +28,18 @@ Friend Module Helpers
         Return f
     End Function
 
-    ''' <summary>Runs act; the button that pick chooses is clicked on every dialog T that shows meanwhile.</summary>
+    ''' <summary>Runs act; the button that pick chooses, if any, is clicked on every dialog T that shows meanwhile.</summary>
     Sub Answering(Of T As Form)(pick As Func(Of T, Button), act As Action)
+        Dim busy As Boolean
         Dim tm As New Timer With {.Interval = 50}
         AddHandler tm.Tick, Sub()
+                                ' a click that opens a further dialog waits here until that one closes
+                                If busy Then Return
+                                busy = True
                                 For Each f In Application.OpenForms.OfType(Of T)().ToList()
-                                    If f.Visible Then pick(f).PerformClick()
+                                    If f.Visible Then pick(f)?.PerformClick()
                                 Next
+                                busy = False
                             End Sub
         tm.Start()
         Try
@@ -42,17 +49,21 @@ Friend Module Helpers
         End Try
     End Sub
 
-    ''' <summary>Drops files on the tracks grid, as the user does.</summary>
-    Sub Drop(f As Form1, ParamArray files() As String)
-        Dim e As New DragEventArgs(New DataObject(DataFormats.FileDrop, files), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
-        GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.DGVTracks, {e})
+    ''' <summary>Raises a control's event through its On... method, as Windows Forms does for user input.</summary>
+    Sub Raise(c As Control, onEvent As String, e As EventArgs)
+        c.GetType().GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
     End Sub
 
-    ''' <summary>A tone of secs seconds, written by ffmpeg under HOME/audio.</summary>
-    Function MakeTrack(name As String, secs As Integer) As String
+    ''' <summary>Drops files on the tracks grid, as the user does.</summary>
+    Sub Drop(f As Form1, ParamArray files() As String)
+        Raise(f.DGVTracks, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, files), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+    End Sub
+
+    ''' <summary>A tone of secs seconds, written by ffmpeg under HOME/audio in the given output format.</summary>
+    Function MakeTrack(name As String, secs As Integer, Optional format As String = "") As String
         Dim file = Path.Combine(Docs, "audio", name)
         Directory.CreateDirectory(Path.GetDirectoryName(file))
-        Using p = Process.Start(New ProcessStartInfo("ffmpeg", $"-loglevel error -y -f lavfi -i sine=duration={secs} ""{file}""") With {.UseShellExecute = False})
+        Using p = Process.Start(New ProcessStartInfo("ffmpeg", $"-loglevel error -y -f lavfi -i sine=duration={secs} {format} ""{file}""") With {.UseShellExecute = False})
             p.WaitForExit()
         End Using
         Return file
