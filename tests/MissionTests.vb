@@ -77,16 +77,14 @@ Public Class MissionTests
     <Fact>
     Sub Create_WritesTheBrivonorMission()
         Dim f = OnMissions()
-        Choose(f, "m1")
-        Assert.True(f.ButNewTransmission.Visible)
-        Confirm(f.ButNewTransmission)
+        Dim mission = String.Join(vbLf, Created(f))
         Dim miz = Path.Combine(Missions, "set1", "m1_BRIVONOR.miz")
-        Assert.True(File.Exists(miz), MBText)
-        Dim mission = Entry(miz, "mission")
+        Assert.StartsWith("New Mission Successfully Created", MBText)
         Assert.Contains("a_radio_transmission(getValueResourceByKey(\""ResKey_Action_9876\""), 5432, true, true, 135000", mission)
+        Assert.Equal(File.ReadAllText(Path.Combine(Brivonor, "BRIVONORTransmission.ogg")), Entry(miz, "l10n/DEFAULT/BRIVONORTransmission.ogg"))
         Assert.Equal("2", Entry(miz, "l10n/DEFAULT/BRIVONOR.ogg"))
         Assert.Contains("[""ResKey_Action_9877""] = ""BRIVONOR.ogg"",", Entry(miz, "l10n/DEFAULT/mapResource"))
-        Assert.True(f.ListView1.FindItemWithText("m1_BRIVONOR").Selected)
+        Assert.True(f.ListView1.Items.Cast(Of ListViewItem).Single(Function(i) i.Selected).Text = "m1_BRIVONOR")
         f.Close()
     End Sub
 
