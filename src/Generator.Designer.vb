@@ -38,13 +38,14 @@ Partial Class Generator
         Me.TBGenerator.Multiline = True
         Me.TBGenerator.Name = "TBGenerator"
         Me.TBGenerator.ReadOnly = True
-        Me.TBGenerator.Size = New System.Drawing.Size(300, 100)
+        Me.TBGenerator.Size = New System.Drawing.Size(300, 90)
         Me.TBGenerator.TabIndex = 0
+        Me.TBGenerator.TabStop = False
         Me.TBGenerator.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'LabProgress
         '
-        Me.LabProgress.Location = New System.Drawing.Point(20, 122)
+        Me.LabProgress.Location = New System.Drawing.Point(20, 110)
         Me.LabProgress.Name = "LabProgress"
         Me.LabProgress.Size = New System.Drawing.Size(300, 20)
         Me.LabProgress.TabIndex = 1
@@ -52,7 +53,7 @@ Partial Class Generator
         '
         'Generate_Button
         '
-        Me.Generate_Button.Location = New System.Drawing.Point(86, 152)
+        Me.Generate_Button.Location = New System.Drawing.Point(86, 138)
         Me.Generate_Button.Name = "Generate_Button"
         Me.Generate_Button.Size = New System.Drawing.Size(77, 27)
         Me.Generate_Button.TabIndex = 2
@@ -60,7 +61,7 @@ Partial Class Generator
         '
         'Cancel_Button
         '
-        Me.Cancel_Button.Location = New System.Drawing.Point(177, 152)
+        Me.Cancel_Button.Location = New System.Drawing.Point(177, 138)
         Me.Cancel_Button.Name = "Cancel_Button"
         Me.Cancel_Button.Size = New System.Drawing.Size(77, 27)
         Me.Cancel_Button.TabIndex = 3

@@ -31,14 +31,14 @@ Partial Class MyMsgBox
         '
         Me.LabMessage.Location = New System.Drawing.Point(12, 12)
         Me.LabMessage.Name = "LabMessage"
-        Me.LabMessage.Size = New System.Drawing.Size(316, 140)
+        Me.LabMessage.Size = New System.Drawing.Size(316, 130)
         Me.LabMessage.TabIndex = 0
         Me.LabMessage.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'OK_Button
         '
         Me.OK_Button.DialogResult = System.Windows.Forms.DialogResult.OK
-        Me.OK_Button.Location = New System.Drawing.Point(86, 162)
+        Me.OK_Button.Location = New System.Drawing.Point(86, 150)
         Me.OK_Button.Name = "OK_Button"
         Me.OK_Button.Size = New System.Drawing.Size(77, 27)
         Me.OK_Button.TabIndex = 1
@@ -47,7 +47,7 @@ Partial Class MyMsgBox
         'Cancel_Button
         '
         Me.Cancel_Button.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.Cancel_Button.Location = New System.Drawing.Point(177, 162)
+        Me.Cancel_Button.Location = New System.Drawing.Point(177, 150)
         Me.Cancel_Button.Name = "Cancel_Button"
         Me.Cancel_Button.Size = New System.Drawing.Size(77, 27)
         Me.Cancel_Button.TabIndex = 2
