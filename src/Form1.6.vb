@@ -152,6 +152,8 @@ Partial Public Class Form1
                 archive.GetEntry("l10n/DEFAULT/BRIVONORTransmission.ogg").Delete()
                 archive.CreateEntryFromFile(K_BRIVONORFile, "l10n/DEFAULT/BRIVONORTransmission.ogg")
             End Using
+            ' Update options rebuilds the .miz from the extracted copy, so it gets the same audio.
+            If Directory.Exists(extractpath) Then File.Copy(K_BRIVONORFile, extractpath & "\l10n\DEFAULT\BRIVONORTransmission.ogg", True)
 
         Catch ex As Exception
             Return False

@@ -149,6 +149,9 @@ Public Class MissionTests
         File.Copy(MakeTrack("new.ogg", 3), Path.Combine(Brivonor, "BRIVONORTransmission.ogg"), True)
         Confirm(f.ButUpdatePlaylist)
         Assert.Equal(File.ReadAllText(Path.Combine(Brivonor, "BRIVONORTransmission.ogg")), Entry(miz, "l10n/DEFAULT/BRIVONORTransmission.ogg"))
+        ' updating the options afterwards keeps the new audio
+        Confirm(f.ButUpdateOptions)
+        Assert.Equal(File.ReadAllText(Path.Combine(Brivonor, "BRIVONORTransmission.ogg")), Entry(miz, "l10n/DEFAULT/BRIVONORTransmission.ogg"))
         f.Close()
     End Sub
 
