@@ -466,6 +466,8 @@ Partial Public Class Form1
                 Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(tkfilename)
                     MyReader.TextFieldType = FileIO.FieldType.Delimited
                     MyReader.SetDelimiters("%%")
+                    ' Titles are saved as they are, so a quote mark in one is plain text.
+                    MyReader.HasFieldsEnclosedInQuotes = False
                     ' The grid is cleared only once the file opened, so a missing tracklist leaves
                     ' the current rows alone.
                     Me.DGVTracks.Rows.Clear()

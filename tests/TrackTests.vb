@@ -163,10 +163,12 @@ Public Class TrackTests
         Dim f = WithTracks("a.mp3", "b.mp3")
         f.DGVTracks.Rows(0).Cells(3).Value = "100"
         f.DGVTracks.Rows(1).Cells(3).Value = "30"
+        f.DGVTracks.Rows(1).Cells(1).Value = """Live"" at ""Home"
         Named("fmt", AddressOf f.MenuSaveCurrentTrackList.PerformClick)
         Dim lines = File.ReadAllLines(Path.Combine(Lists, "fmt.tkl"))
         Assert.Equal("a.mp3%%%%00:01%%100%%" & Path.Combine(Docs, "audio", "a.mp3"), lines(0))
         f.Load_Track_List("fmt")
+        Assert.Equal("""Live"" at ""Home", f.DGVTracks.Rows(1).Cells(1).Value)
         f.ButSelAll.PerformClick()
         Assert.Equal("2 Tracks" & vbCrLf & "2 Minutes", f.TXTSelTotals.Text)
         File.Delete(Path.Combine(Docs, "audio", "b.mp3"))
