@@ -184,6 +184,8 @@ Partial Public Class Form1
             ' because FirstStatic is that same string instance.
             PSTracks = Array.FindAll(AStatics, Function(s As String) Not s Is FirstStatic)
         End If
+        ' A folder holding only the opening static plays that one after each track too.
+        If PSTracks.Length = 0 Then PSTracks = {FirstStatic}
         Dim ASTrack As New FileInfo(FirstStatic)
         Try
             ' Duration text such as "00:03:25.1234567" gives "03:25" here, so 3 * 60 + 25 = 205

@@ -37,6 +37,18 @@ Public Class GeneratorTests
         Assert.Contains("$$Opening.mp3", inputs(1))
         Assert.Contains("concat=n=5:", PLArguements)
         f.Close()
+        ' a filler folder holding one file only: that file opens and follows each track
+        Dim one = Path.Combine("Static", "2One Gap")
+        Directory.CreateDirectory(one)
+        File.Copy(Path.Combine("Static", "1Radio Static", "Gap.mp3"), Path.Combine(one, "Gap.mp3"), True)
+        Try
+            f = WithTwoTracks()
+            f.LBStatics.SelectedIndex = 2
+            Assert.Equal(16, Generate(f), 0)
+            f.Close()
+        Finally
+            Directory.Delete(one, True)
+        End Try
     End Sub
 
     <Fact>
