@@ -53,11 +53,11 @@ Public Class NewFileDialog
         Me.Close()
     End Sub
     ''' <summary>
-    ''' Tests the name by creating and deleting "&lt;name&gt;.test" in the current directory. Any
+    ''' Tests the name by creating and deleting "&lt;name&gt;.test" in the temp folder. Any
     ''' exception, such as a bad character or a denied write, gives False.
     ''' </summary>
     Private Function ValidateFilename(ByVal preffix As String) As Boolean
-        Dim filename As String = My.Computer.FileSystem.CurrentDirectory + "\" & preffix & ".test"
+        Dim filename As String = IO.Path.GetTempPath() & preffix & ".test"
         Dim randomtext As String = "test"
         Try
             Using sw As IO.StreamWriter = New IO.StreamWriter(filename)

@@ -78,14 +78,21 @@ Public Class TrackTests
     <Fact>
     Sub TrackListFiles_SaveLoadAndDelete()
         Dim f = WithTracks("a.mp3", "b.mp3")
-        Named("mix", AddressOf f.MenuSaveCurrentTrackList.PerformClick)
-        Assert.True(File.Exists(Path.Combine(Lists, "mix.tkl")))
-        f.ButSelAll.PerformClick()
-        f.ButDelSelected.PerformClick()
-        Assert.Equal({"mix"}, Named("mix", AddressOf f.MenuLoadTrackList.PerformClick))
-        Assert.Equal({"a.mp3", "b.mp3"}, Names(f))
-        Named("mix", AddressOf f.DeleteATrackListToolStripMenuItem.PerformClick)
-        Assert.False(File.Exists(Path.Combine(Lists, "mix.tkl")))
+        ' a working folder that nobody can write to, as an install folder can be
+        Dim cwd = Environment.CurrentDirectory
+        Environment.CurrentDirectory = "/proc"
+        Try
+            Named("mix", AddressOf f.MenuSaveCurrentTrackList.PerformClick)
+            Assert.True(File.Exists(Path.Combine(Lists, "mix.tkl")))
+            f.ButSelAll.PerformClick()
+            f.ButDelSelected.PerformClick()
+            Assert.Equal({"mix"}, Named("mix", AddressOf f.MenuLoadTrackList.PerformClick))
+            Assert.Equal({"a.mp3", "b.mp3"}, Names(f))
+            Named("mix", AddressOf f.DeleteATrackListToolStripMenuItem.PerformClick)
+            Assert.False(File.Exists(Path.Combine(Lists, "mix.tkl")))
+        Finally
+            Environment.CurrentDirectory = cwd
+        End Try
         f.Close()
     End Sub
 
