@@ -93,14 +93,14 @@ Partial Public Class Form1
     ''' </summary>
     Private Declare Sub keybd_event Lib "user32.dll" (ByVal bVk As Byte,
                                           ByVal bScan As Byte,
-                                          ByVal dwFlags As Long,
-                                          ByVal dwExtraInfo As Long)
+                                          ByVal dwFlags As Integer,
+                                          ByVal dwExtraInfo As IntPtr)
     ''' <summary>
     ''' The Alias binds to the ANSI entry point of MapVirtualKey. Depending on wMapType, it converts
     ''' between virtual-key codes and scan codes, such as the bScan value keybd_event expects.
     ''' </summary>
-    Declare Function MapVirtualKey Lib "user32" Alias "MapVirtualKeyA" (ByVal wCode As Long,
-                                                          ByVal wMapType As Long) As Byte
+    Declare Function MapVirtualKey Lib "user32" Alias "MapVirtualKeyA" (ByVal wCode As Integer,
+                                                          ByVal wMapType As Integer) As Byte
     Dim MyDocs As String
     Dim SystemFolder As String
     Dim TempFolder As String

@@ -7,10 +7,10 @@ Public Class NewFileDialog
     Public Const KEYEVENTF_KEYUP As Int32 = 2
     Private invalidchars() As Char = System.IO.Path.GetInvalidFileNameChars()
     Private Declare Sub keybd_event Lib "user32.dll" _
-    (ByVal bVk As Byte, ByVal bScan As Byte, ByVal dwFlags As Int64,
-    ByVal dwExtraInfo As Int64)
+    (ByVal bVk As Byte, ByVal bScan As Byte, ByVal dwFlags As Int32,
+    ByVal dwExtraInfo As IntPtr)
 
-    Public Declare Function MapVirtualKey Lib "user32" Alias "MapVirtualKeyA" (ByVal wCode As Long, ByVal wMapType As Long) As Byte
+    Public Declare Function MapVirtualKey Lib "user32" Alias "MapVirtualKeyA" (ByVal wCode As Int32, ByVal wMapType As Int32) As Byte
 
     Private Sub OK_Button_Click(sender As Object, e As EventArgs) Handles OK_Button.Click
         ' An empty name fails here because no string sorts below "". The name is checked by really

@@ -3,11 +3,13 @@
  * rebuilt here, so both only return. Built as libuser32.so beside RadioBRIVONOR.exe,
  * where Mono looks for "user32.dll" and "user32". */
 
-void keybd_event(unsigned char bVk, unsigned char bScan, long long dwFlags, long long dwExtraInfo)
+#include <stdint.h>
+
+void keybd_event(unsigned char bVk, unsigned char bScan, unsigned int dwFlags, uintptr_t dwExtraInfo)
 {
 }
 
-unsigned char MapVirtualKeyA(long long wCode, long long wMapType)
+unsigned char MapVirtualKeyA(unsigned int wCode, unsigned int wMapType)
 {
     return 0;
 }
