@@ -26,6 +26,7 @@ Public Class NewFileDialog
                     System.IO.File.Copy(BrivonorFolder + "\BRIVONORTransmission.ogg", PlaylistFolder + "\" + ComTracklistName.Text + ".ogg", overwrite:=True)
                 Catch ex As Exception
                     MyMBox("Failed to write copy", MsgBoxStyle.ApplicationModal, "Nope")
+                    Exit Sub
                 End Try
                 DialogResult = DialogResult.OK
                 Me.Close()
