@@ -455,8 +455,7 @@ Partial Public Class Form1
             CBLoop.Checked = True
             If File.Exists(mizpath) Then
                 Try
-                    ' Using closes the archive even when reading fails; any error is swallowed and
-                    ' leaves the buttons as set so far.
+                    ' Using closes the archive even when reading fails.
                     Using zip As ZipArchive = ZipFile.OpenRead(mizpath)
                         ButUpdateOptions.Visible = False
                         PBUpdateOptions.Visible = False
@@ -498,7 +497,8 @@ Partial Public Class Form1
                         End If
                     End Using
                 Catch ex As Exception
-
+                    Cursor = Cursors.Default
+                    TBSelectedFile.Text = "Unable To read Selected Mission"
                 End Try
             End If
         End If
