@@ -436,9 +436,11 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub ListView1_ItemSelectionChanged(sender As Object, e As ListViewItemSelectionChangedEventArgs) Handles ListView1.ItemSelectionChanged
         If e.IsSelected Then
+            ' TreeSelected is the node whose missions are listed, also after a right click, which
+            ' selects no node.
             ' The node Tag holds a DirectoryInfo, read late-bound here.
-            mizpath = TreeView1.SelectedNode.Tag.fullname & "\" & e.Item.Text & ".miz"
-            K_mizBRIVONOR = TreeView1.SelectedNode.Tag.fullname & "\" & e.Item.Text
+            mizpath = TreeSelected.Tag.fullname & "\" & e.Item.Text & ".miz"
+            K_mizBRIVONOR = TreeSelected.Tag.fullname & "\" & e.Item.Text
             CurFilePrefix = e.Item.Text
             extractpath = SystemFolder & "\Temp\" & e.Item.Text
             Mizname = e.Item.Text
