@@ -1,3 +1,6 @@
+Imports System.Threading.Thread
+Imports System.Media
+
 Partial Class Form1
     Inherits System.Windows.Forms.Form
 

@@ -1,7 +1,0 @@
-Imports System.Threading.Thread
-Imports System.Media
-
-Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
-
-End Class
