@@ -5,12 +5,6 @@ Imports System.Runtime.InteropServices
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region "Variables"
-#End Region
-
-#Region "Controls"
-#End Region
-
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         'set cell width to fill grid in designer
@@ -37,7 +31,7 @@ Partial Public Class Form1
             Try
                 My.Computer.FileSystem.CreateDirectory(BrivonorFolder)
             Catch ex As Exception
-                MyMBox("unable to create RadioBRIVONOR folder your Documents folder" & vbCrLf & "check you have permission" & BrivonorFolder, 0, "Terminating program")
+                MyMBox("unable to create RadioBRIVONOR folder your Documents folder" & vbCrLf & "check you have permission" & BrivonorFolder, MsgBoxStyle.OkOnly, "Terminating program")
                 End
             End Try
 
@@ -47,7 +41,7 @@ Partial Public Class Form1
             Try
                 My.Computer.FileSystem.CreateDirectory(SystemFolder)
             Catch ex As Exception
-                MyMBox("unable to create RadioBRIVONOR System folder your Documents folder" & vbCrLf & "check you have permission" & SystemFolder, 0, "Terminating program")
+                MyMBox("unable to create RadioBRIVONOR System folder your Documents folder" & vbCrLf & "check you have permission" & SystemFolder, MsgBoxStyle.OkOnly, "Terminating program")
                 End
             End Try
         End If
@@ -56,7 +50,7 @@ Partial Public Class Form1
             Try
                 My.Computer.FileSystem.CreateDirectory(TracksFolder)
             Catch ex As Exception
-                MyMBox("unable to create RadioBRIVONOR Tracklists folder your Documents folder" & vbCrLf & "check you have permission" & TracksFolder, 0, "Terminating program")
+                MyMBox("unable to create RadioBRIVONOR Tracklists folder your Documents folder" & vbCrLf & "check you have permission" & TracksFolder, MsgBoxStyle.OkOnly, "Terminating program")
                 End
             End Try
         End If
@@ -64,7 +58,7 @@ Partial Public Class Form1
             Try
                 My.Computer.FileSystem.CreateDirectory(PlaylistFolder)
             Catch ex As Exception
-                MyMBox("unable to create RadioBRIVONOR Radio Playlists folder your Documents folder" & vbCrLf & "check you have permission" & PlaylistFolder, 0, "Terminating program")
+                MyMBox("unable to create RadioBRIVONOR Radio Playlists folder your Documents folder" & vbCrLf & "check you have permission" & PlaylistFolder, MsgBoxStyle.OkOnly, "Terminating program")
                 End
             End Try
         End If
@@ -72,7 +66,7 @@ Partial Public Class Form1
             Try
                 My.Computer.FileSystem.CreateDirectory(TempFolder)
             Catch ex As Exception
-                MyMBox("unable to create RadioBRIVONOR Temp folder your Documents folder" & vbCrLf & "check you have permission" & TempFolder, 0, "Terminating program")
+                MyMBox("unable to create RadioBRIVONOR Temp folder your Documents folder" & vbCrLf & "check you have permission" & TempFolder, MsgBoxStyle.OkOnly, "Terminating program")
                 End
             End Try
         End If
@@ -128,15 +122,15 @@ Partial Public Class Form1
     End Sub
 
     Private Sub DGVTracks_CellMouseEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DGVTracks.CellMouseEnter
-        ' Sending Control (virtual key 17) down while the pointer is over a cell makes plain
+        ' Sending Control down while the pointer is over a cell makes plain
         ' clicks add to or toggle the multi-row selection. The key-up at CellMouseLeave must
         ' always follow, or Control stays held for the whole system.
-        keybd_event(17, MapVirtualKey(17, 0), 0, 0)
+        keybd_event(Keys.ControlKey, MapVirtualKey(Keys.ControlKey, 0), 0, 0)
     End Sub
 
     Private Sub DGVTracks_CellMouseLeave(sender As Object, e As DataGridViewCellEventArgs) Handles DGVTracks.CellMouseLeave
-        ' &H2 is the key-up flag, which releases the Control press sent on CellMouseEnter.
-        keybd_event(17, MapVirtualKey(17, 0), &H2, 0)
+        ' This releases the Control press sent on CellMouseEnter.
+        keybd_event(Keys.ControlKey, MapVirtualKey(Keys.ControlKey, 0), KEYEVENTF_KEYUP, 0)
     End Sub
 
     Private Sub DGVTracks_SelectionChanged(sender As Object, e As EventArgs) Handles DGVTracks.SelectionChanged
@@ -202,7 +196,7 @@ Partial Public Class Form1
             DialogType = "Copysave"
             NewFileDialog.ShowDialog()
         Else
-            MyMBox("BRIVONORTransmission.ogg Not Found", 0, "Oh No !")
+            MyMBox("BRIVONORTransmission.ogg Not Found", MsgBoxStyle.OkOnly, "Oh No !")
         End If
     End Sub
     Private Sub LBStatics_SelectedIndexChanged(sender As Object, e As EventArgs) Handles LBStatics.SelectedIndexChanged
@@ -445,7 +439,7 @@ Partial Public Class Form1
                     Next
                 End Using
             Catch ex As Exception
-                MyMBox("Unable to save Track listing", 1, "Oops!")
+                MyMBox("Unable to save Track listing", MsgBoxStyle.OkCancel, "Oops!")
             End Try
         End If
     End Sub
@@ -487,11 +481,11 @@ Partial Public Class Form1
                     End While
                 End Using
             Catch ex As Exception
-                MyMBox("Error reading" & tkfilename & vbCrLf & "file probably corrupt", 0, "Terminating Program")
+                MyMBox("Error reading" & tkfilename & vbCrLf & "file probably corrupt", MsgBoxStyle.OkOnly, "Terminating Program")
                 End
             End Try
             If errcount > 0 Then
-                MyMBox(errcount & " track(s) Then Not loaded As originals Not found", 0, "Warning")
+                MyMBox(errcount & " track(s) Then Not loaded As originals Not found", MsgBoxStyle.OkOnly, "Warning")
             End If
             DGVTracks.ClearSelection()
             Calculate_Track_Totals()

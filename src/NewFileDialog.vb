@@ -109,8 +109,8 @@ Public Class NewFileDialog
                 ComTracklistName.Select()
                 ' Focus comes first so the synthetic Down key press and release reach the combo
                 ' box and select an entry.
-                keybd_event(40, MapVirtualKey(40, 0), 0, 0)
-                keybd_event(40, MapVirtualKey(40, 0), &H2, 0)
+                keybd_event(Keys.Down, MapVirtualKey(Keys.Down, 0), 0, 0)
+                keybd_event(Keys.Down, MapVirtualKey(Keys.Down, 0), KEYEVENTF_KEYUP, 0)
             Case "Copysave"
                 ComTracklistName.DropDownStyle = ComboBoxStyle.DropDown
                 Label1.Text = "Enter name for the Playlist Copy" & vbCrLf & vbCrLf & "OR Select a Copy to overwrite"
@@ -136,8 +136,8 @@ Public Class NewFileDialog
                     ComTracklistName.Items.Add(fn.Substring(lastslash + 1, fs))
                 Next
                 ComTracklistName.Select()
-                keybd_event(40, MapVirtualKey(40, 0), 0, 0)
-                keybd_event(40, MapVirtualKey(40, 0), &H2, 0)
+                keybd_event(Keys.Down, MapVirtualKey(Keys.Down, 0), 0, 0)
+                keybd_event(Keys.Down, MapVirtualKey(Keys.Down, 0), KEYEVENTF_KEYUP, 0)
 
             Case Else
 
