@@ -61,9 +61,9 @@ Partial Public Class Form1
             Dim reskeys(3) As String
             ' The second key is the first plus one. A non-numeric K_reskey_1 throws here and the
             ' function returns False.
-            Dim k1_1 As String = CStr(CInt(K_reskey_1) + 1)
+            Dim reskey_2 As String = CStr(CInt(K_reskey_1) + 1)
             reskeys(0) = "[""ResKey_Action_" & K_reskey_1 & """] = ""BRIVONORTransmission.ogg"","
-            reskeys(1) = "[""ResKey_Action_" & k1_1 & """] = ""BRIVONOR.ogg"","
+            reskeys(1) = "[""ResKey_Action_" & reskey_2 & """] = ""BRIVONOR.ogg"","
             reskeys(2) = "} -- end of mapResource"
             File.AppendAllLines(extractpath & "BRIVONOR\l10n\DEFAULT\mapResource", reskeys)
 
@@ -364,7 +364,7 @@ Partial Public Class Form1
         K_am = "false"
     End Sub
 
-    Private Sub TBFreq_Validated(sender As Object, e As EventArgs)
+    Private Sub NUDFreq_Validated(sender As Object, e As EventArgs)
         K_freq = NUDFreq.Value
     End Sub
 

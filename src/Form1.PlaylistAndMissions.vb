@@ -13,7 +13,7 @@ Partial Public Class Form1
             Exit Sub
         End If
         ' Progress lines go to Progger.txt in the working folder, and only errors are logged.
-        Dim ProcDloggle As String = "-loglevel error" & " -progress " & Chr(34) & "Progger.txt" & Chr(34)
+        Dim ProcLogging As String = "-loglevel error" & " -progress " & Chr(34) & "Progger.txt" & Chr(34)
         Dim Pldur As String = ""
         Dim PLFilter As String = " -filter_complex concat=n="
         Dim PLCount As String = CStr(DGVTracks.SelectedRows.Count)
@@ -55,7 +55,7 @@ Partial Public Class Form1
             ' Placed before each "-i", so it trims the start of that input only.
             LeadCutsecs = " -ss " & NUDLeadSecs.Value
         End If
-        PLArguements = ProcDloggle
+        PLArguements = ProcLogging
         ' put the first static on the playlist if Statics are used
         If LBStatics.SelectedIndex > 0 Then
             PLArguements = PLArguements & " -i " & Chr(34) & FirstStatic & Chr(34)
@@ -176,9 +176,9 @@ Partial Public Class Form1
             PSTracks = Array.FindAll(RemFirst, Function(s As String) Not s Like "*" & Path.DirectorySeparatorChar & "$$*.mp3")
         Else
             ' Saves the first static for last because it will be used as the start of the playlist
-            Dim uppers As New Random
+            Dim rndFirst As New Random
             ' With no .mp3 files in the folder there is no element to pick and this index throws.
-            FirstStatic = AStatics(uppers.Next(AStatics.Length))
+            FirstStatic = AStatics(rndFirst.Next(AStatics.Length))
             PSTracks = New String(AStatics.Length - 1) {}
             ' "Is" compares references, which excludes exactly the array entry picked above
             ' because FirstStatic is that same string instance.
@@ -237,15 +237,15 @@ Partial Public Class Form1
     Sub Populate_GBPlaylist()
         If File.Exists(BrivonorFolder & "\BRIVONORTransmission.ogg") Then
             Dim CurrFile As New FileInfo(BrivonorFolder & "\BRIVONORTransmission.ogg")
-            Dim DurS As String
+            Dim SizeS As String
             Try
                 ' The first eight characters give hh:mm:ss.
-                Dim Degubo As String = Mid(TagLib.File.Create(CurrFile.FullName).Properties.Duration.ToString, 1, 8)
+                Dim DurS As String = Mid(TagLib.File.Create(CurrFile.FullName).Properties.Duration.ToString, 1, 8)
                 ' Above 1024 bytes the size is shown in rounded KB, so 5,300,000 bytes shows as
                 ' 5,176 KB.
-                If CurrFile.Length > 1024 Then DurS = Format(Math.Round(CurrFile.Length / 1024), "###,###,###,##0") & " KB" Else DurS = CurrFile.Length & " Bytes"
+                If CurrFile.Length > 1024 Then SizeS = Format(Math.Round(CurrFile.Length / 1024), "###,###,###,##0") & " KB" Else SizeS = CurrFile.Length & " Bytes"
                 GBPlaylist.Visible = True
-                TBCurrPlaylist.Text = "BRIVONORTransmission.ogg" & vbCrLf & "Duration: " & Degubo & vbCrLf & "File Size: " & DurS
+                TBCurrPlaylist.Text = "BRIVONORTransmission.ogg" & vbCrLf & "Duration: " & DurS & vbCrLf & "File Size: " & SizeS
             Catch ex As Exception
                 ' A file the tag reader cannot open hides the panel instead of showing stale
                 ' details.
@@ -408,8 +408,8 @@ Partial Public Class Form1
         LBSelPlaylist.Items.Clear()
         Dim Dinfo As New DirectoryInfo(PlaylistFolder)
         For Each foundFile As FileInfo In Dinfo.GetFiles("*.ogg")
-            Dim mizitem = foundFile.Name.Substring(0, foundFile.Name.Length - 4)
-            LBSelPlaylist.Items.Add(mizitem)
+            Dim copyitem = foundFile.Name.Substring(0, foundFile.Name.Length - 4)
+            LBSelPlaylist.Items.Add(copyitem)
         Next
     End Sub
 
@@ -447,7 +447,7 @@ Partial Public Class Form1
 
 
             ' Archive entry names use forward slashes as stored in the .miz.
-            Dim BriefLoc As String = "l10n/DEFAULT/BRIVONORTransmission.ogg"
+            Dim TransmissionLoc As String = "l10n/DEFAULT/BRIVONORTransmission.ogg"
             ' Defaults are reset before any options are read from the mission.
             RBAM.Checked = True
             RBCoalBlue.Checked = True
@@ -461,7 +461,7 @@ Partial Public Class Form1
                     Using zip As ZipArchive = ZipFile.OpenRead(mizpath)
                         ButUpdateOptions.Visible = False
                         PBUpdateOptions.Visible = False
-                        If zip.GetEntry(BriefLoc) Is Nothing Then
+                        If zip.GetEntry(TransmissionLoc) Is Nothing Then
                             If RBCurrPlaylist.Checked Or RBSelPlaylist.Checked Then
                                 ButNewTransmission.Visible = True
                                 PBNewTransmission1.Visible = True

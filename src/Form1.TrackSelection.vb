@@ -384,7 +384,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Check_for_DGVTracks_Scrollbar()
-        Dim maxi As Integer
+        Dim colwidth As Integer
         Dim hasvscroll As Boolean
 
         ' When the grid's own vertical scrollbar shows, its width comes out of the two fill
@@ -392,12 +392,12 @@ Partial Public Class Form1
         ' 248, or 258 without the bar.
         hasvscroll = If((From control As VScrollBar In Me.DGVTracks.Controls.OfType(Of VScrollBar)()).SingleOrDefault?.Visible, False)
         If hasvscroll Then
-            maxi = (Me.DGVTracks.Width - Me.DGVTracks.Columns(2).Width - SystemInformation.VerticalScrollBarWidth) / 2 - 2
+            colwidth = (Me.DGVTracks.Width - Me.DGVTracks.Columns(2).Width - SystemInformation.VerticalScrollBarWidth) / 2 - 2
         Else
-            maxi = (Me.DGVTracks.Width - Me.DGVTracks.Columns(2).Width) / 2 - 2
+            colwidth = (Me.DGVTracks.Width - Me.DGVTracks.Columns(2).Width) / 2 - 2
         End If
-        Me.DGVTracks.Columns(0).Width = maxi
-        Me.DGVTracks.Columns(1).Width = maxi
+        Me.DGVTracks.Columns(0).Width = colwidth
+        Me.DGVTracks.Columns(1).Width = colwidth
     End Sub
     ''' <summary>
     ''' This returns True only for an OK result. Any other result, including closing the box, gives
@@ -557,20 +557,20 @@ Partial Public Class Form1
 
     Public Sub Load_Statics()
         Me.LBStatics.Items.Add("None")
-        Dim itempath As String
-        Dim strarrbits() As String
+        Dim itemname As String
+        Dim staticdirs() As String
         Dim i As Integer = 1
         ' "Static" is relative, so it is looked up under the current working directory.
-        strarrbits = Directory.GetDirectories("Static")
+        staticdirs = Directory.GetDirectories("Static")
         ' StaticsTxt index must match the list box index. Slot 0 belongs to "None", so folders
         ' start at 1.
-        ReDim StaticsTxt(strarrbits.Length + 1)
+        ReDim StaticsTxt(staticdirs.Length + 1)
         StaticsTxt(0) = "Tracks are joined without any fillers"
-        For Each DirName As String In strarrbits
+        For Each DirName As String In staticdirs
             ' The name shown skips the backslash and the next character too, so "Static\1Rain"
             ' shows as "Rain".
-            itempath = DirName.Substring(DirName.LastIndexOf(Path.DirectorySeparatorChar) + 2)
-            Me.LBStatics.Items.Add(itempath)
+            itemname = DirName.Substring(DirName.LastIndexOf(Path.DirectorySeparatorChar) + 2)
+            Me.LBStatics.Items.Add(itemname)
             Try
                 StaticsTxt(i) = File.ReadAllText(DirName & "\Desc.txt")
             Catch ex As Exception

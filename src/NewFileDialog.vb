@@ -59,11 +59,11 @@ Public Class NewFileDialog
     ''' </summary>
     Private Function ValidateFilename(ByVal preffix As String) As Boolean
         Dim filename As String = IO.Path.GetTempPath() & preffix & ".test"
-        Dim randomtext As String = "test"
+        Dim testtext As String = "test"
         Try
             Using sw As IO.StreamWriter = New IO.StreamWriter(filename)
                 Try
-                    sw.WriteLine(randomtext)
+                    sw.WriteLine(testtext)
                 Catch ex As Exception
                     Return False
                 End Try
