@@ -38,7 +38,7 @@ Partial Public Class Form1
             ' FindItemWithText matches by prefix and returns Nothing when no item matches, in
             ' which case .Index throws.
             ListView1.Items(ListView1.FindItemWithText(CurFilePrefix & "_BRIVONOR").Index).Selected = True
-            MyMBox(("New Mission Successfully Created:" & vbCrLf & vbCrLf & CurFilePrefix & vbCrLf & vbCrLf & "(To Use, Launch the Mission in DCS," & vbCrLf & "Tune Radio to Selected Band/Frequency," & vbCrLf & "Use F10 menu to Start/Stop Broadcast)"), MsgBoxStyle.ApplicationModal, "Create BRIVONOR Version")
+            MyMBox("New Mission Successfully Created:" & vbCrLf & vbCrLf & CurFilePrefix & vbCrLf & vbCrLf & "(To Use, Launch the Mission in DCS," & vbCrLf & "Tune Radio to Selected Band/Frequency," & vbCrLf & "Use F10 menu to Start/Stop Broadcast)", MsgBoxStyle.ApplicationModal, "Create BRIVONOR Version")
         End If
     End Sub
 

@@ -108,7 +108,6 @@ Partial Public Class Form1
         ' End playlist and output command
         PLArguements = PLArguements & PLFilter & PLCount & PLFilter2 & Pldur & output
         ' constructs dialog
-        TPLLen = TTime + PLTotSLen
         Dim PLReturn As String
         ' When the estimate exceeds the limit, the limit is reported because the output is cut
         ' there.
@@ -163,23 +162,19 @@ Partial Public Class Form1
     Private Sub Get_Statics(ByVal StatFolder As String, ByVal NumTracks As Integer)
         ' Quick setup in case next link doesn't work
         Dim AStatics As String() = Directory.GetFiles(Path.Combine("Static", StatFolder), "*.mp3")
-        Dim AFStatics As String() = AStatics
         Dim PSTracks As String()
         ' In a Like pattern "$" is literal, so this picks the first file whose name starts with
         ' "$$" as the opening static.
-        Dim AFirstStatic As String = Array.Find(AFStatics, Function(s As String) s Like "*" & Path.DirectorySeparatorChar & "$$*.mp3")
+        Dim AFirstStatic As String = Array.Find(AStatics, Function(s As String) s Like "*" & Path.DirectorySeparatorChar & "$$*.mp3")
         If AFirstStatic IsNot Nothing Then
             ' If an AmbientFirst static exists from the same Playlist, make that the first running track
             FirstStatic = AFirstStatic
-            PSTracks = New String(AStatics.Length - 1) {}
-            Dim RemFirst As String() = AStatics
-            PSTracks = Array.FindAll(RemFirst, Function(s As String) Not s Like "*" & Path.DirectorySeparatorChar & "$$*.mp3")
+            PSTracks = Array.FindAll(AStatics, Function(s As String) Not s Like "*" & Path.DirectorySeparatorChar & "$$*.mp3")
         Else
             ' Saves the first static for last because it will be used as the start of the playlist
             Dim rndFirst As New Random
             ' With no .mp3 files in the folder there is no element to pick and this index throws.
             FirstStatic = AStatics(rndFirst.Next(AStatics.Length))
-            PSTracks = New String(AStatics.Length - 1) {}
             ' "Is" compares references, which excludes exactly the array entry picked above
             ' because FirstStatic is that same string instance.
             PSTracks = Array.FindAll(AStatics, Function(s As String) Not s Is FirstStatic)
@@ -301,7 +296,7 @@ Partial Public Class Form1
         Dim Copyfile As String = PlaylistFolder & "\" & LBSelPlaylist.SelectedItem & ".ogg"
         If File.Exists(Copyfile) Then
             Try
-                File.Delete(PlaylistFolder & "\" & LBSelPlaylist.SelectedItem & ".ogg")
+                File.Delete(Copyfile)
                 Populate_CopiesList()
                 ' After a delete the first remaining copy is selected; with none left the current
                 ' broadcast is offered only if it exists.
@@ -469,7 +464,6 @@ Partial Public Class Form1
                             End If
                             PBUpdatePlaylist.Visible = False
                             ButUpdatePlaylist.Visible = False
-                            TBSelectedFile.Text = ""
                             TBSelectedFile.Text = "Click 'Create' to Generate a '_BRIVONOR' Version" & vbCrLf &
                             "of this Mission with Radio Transmission"
 

@@ -361,7 +361,7 @@ Partial Public Class Form1
         Dim dgv As DataGridView = Me.DGVTracks
         Dim dgvrc As DataGridViewRowCollection = dgv.Rows
         Dim dgvr As DataGridViewRow
-        Dim selrows As New List(Of Integer)
+        Dim selrows As List(Of Integer)
         Dim maxrows As Integer
         maxrows = If(dgv.AllowUserToAddRows, _
                                         dgvrc.Count - 2, _
